@@ -1,0 +1,36 @@
+Imports System.Runtime.InteropServices
+
+Module Iconos
+
+    Private Const SHGFI_ICON As Integer = &H100
+    Private Const SHGFI_SMALLICON As Integer = &H1
+    Private Const SHGFI_LARGEICON As Integer = &H0
+
+
+    <StructLayout(LayoutKind.Sequential)> _
+    Private Structure SHFILEINFO
+        Public hIcon As IntPtr
+        Public iIcon As Integer
+        Public dwAttributes As Integer
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=260), VBFixedString(260)> _
+        Public szDisplayName As String
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=80), VBFixedString(80)> _
+        Public szTypeName As String
+    End Structure
+    Private Declare Function SHGetFileInfo Lib "shell32" Alias "SHGetFileInfoA" (ByVal pszPath As String, ByVal dwFileAttributes As Integer, ByRef psfi As  _
+     SHFILEINFO, ByVal ByValcbFileInfo As Integer, ByVal uFlags As Integer) As Integer
+
+    Public Function Extract(ByVal File As String, ByVal Size As IconSize) As Icon
+        Dim fi As New SHFILEINFO
+        Dim flags As Integer
+        Dim ReturnValue As Integer
+        Select Case Size
+            Case IconSize.Large
+                flags = SHGFI_ICON
+            Case Else
+                flags = SHGFI_ICON Or SHGFI_SMALLICON
+        End Select
+        ReturnValue = SHGetFileInfo(File, 0, fi, Marshal.SizeOf(fi), flags)
+        Extract = Icon.FromHandle(fi.hIcon)
+    End Function
+End Module
