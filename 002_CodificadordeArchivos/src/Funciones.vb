@@ -81,7 +81,7 @@ NextClave:
         End If
     End Function
     Function ExtrRutArch(ByVal Ruta As String) As Object
-        Return Mid(Ruta, 1, BuscarCadena(Ruta, "\", True))
+        Return Mid(Ruta, 1, Math.Max(BuscarCadena(Ruta, "\", True), BuscarCadena(Ruta, "/", True)))
     End Function
     Sub EnumFiles(ByVal ListBox1 As ListBox, ByVal ListBox2 As ListBox, ByVal Ruta As String)
         FileClose()
@@ -200,8 +200,8 @@ NextClave:
         Try
             Dim Base As String = Path.GetFullPath(Carpeta)
             Dim Completa As String = Path.GetFullPath(Ruta)
-            If Not Base.EndsWith("\") Then Base &= "\"
-            If Not Completa.EndsWith("\") Then Completa &= "\"
+            If Not Base.EndsWith(Path.DirectorySeparatorChar) Then Base &= Path.DirectorySeparatorChar
+            If Not Completa.EndsWith(Path.DirectorySeparatorChar) Then Completa &= Path.DirectorySeparatorChar
             Return Completa.StartsWith(Base, StringComparison.OrdinalIgnoreCase)
         Catch
             Return False

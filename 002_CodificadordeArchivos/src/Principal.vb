@@ -246,7 +246,7 @@ NoDir:
         ' Fallo turn it back on.
         Automatismos.Enabled = False
 
-        If Mid(Ruta, Ruta.Length, 1) <> "\" Then Ruta = Ruta & "\"
+        If Mid(Ruta, Ruta.Length, 1) <> "\" And Mid(Ruta, Ruta.Length, 1) <> Path.DirectorySeparatorChar Then Ruta = Ruta & "\"
         TxtRutaActual.Text = Ruta
         Dim CD As New DirectoryInfo(Ruta)
         IconosExplorador.Images.Clear()
@@ -330,7 +330,7 @@ Fallo:
     Sub fRaiz(ByVal TxtRutaActual As TextBox, ByVal Lista As ListView, ByVal IconosExplorador As ImageList)
         ' Three characters or fewer is a drive root such as C:\.
         If TxtRutaActual.Text = "Mi PC" Or TxtRutaActual.Text.Length <= 3 Then Exit Sub
-        Explorar(Mid(TxtRutaActual.Text, 1, 3), TxtRutaActual, Lista, IconosExplorador)
+        Explorar(Path.GetPathRoot(TxtRutaActual.Text), TxtRutaActual, Lista, IconosExplorador)
     End Sub
     Sub fArriba(ByVal TxtRutaActual As TextBox, ByVal TxtRutaFantasma As TextBox, ByVal Lista As ListView, ByVal IconosExplorador As ImageList)
         If TxtRutaActual.Text = "Mi PC" Then Exit Sub
@@ -356,6 +356,9 @@ Fallo:
             Else
                 RutaEspera = Mid(TxtRutaActual.Text, 1, BuscarCadena(TxtRutaActual.Text, "\", True) - 1)
             End If
+        ElseIf BuscarCadena(TxtRutaActual.Text, "\", True) = 0 Then
+            ' A first-level folder such as /tmp has no backslash left: its parent is the root.
+            RutaEspera = Path.GetPathRoot(TxtRutaActual.Text)
         Else
             RutaEspera = Mid(TxtRutaActual.Text, 1, BuscarCadena(TxtRutaActual.Text, "\", True) - 1)
         End If
@@ -532,7 +535,7 @@ Final:
             End If
             picImg.Image.Dispose()
             picImg.Image = Nothing
-            picImg.Image = Image.FromFile(TxtRutDir1.Text & Explorador1.SelectedItems(0).Text)
+            picImg.Image = Image.FromFile(Path.GetFullPath(TxtRutDir1.Text & Explorador1.SelectedItems(0).Text))
 
         Else
             lblNombre.Text = ""
@@ -545,7 +548,8 @@ Final:
     Private Sub picImg_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picImg.DoubleClick
         On Error Resume Next
         Explorador1.BackgroundImage.Dispose()
-        Explorador1.BackgroundImage = picImg.Image
+        ' The list keeps a copy of its own, since the preview's image is disposed on the next selection.
+        Explorador1.BackgroundImage = picImg.Image.Clone
     End Sub
 
     Private Sub btnPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPlay.Click

@@ -1,0 +1,16 @@
+Imports Codificador_de_Archivos.MP3
+
+' Play and Stop send their MCI commands through winmm's mciSendString.
+Public Class MP3Tests
+
+    <Fact>
+    Public Sub CadaOrdenDejaElCodigoDeMCI()
+        Dim Abrir, Tocar, Parar, Cerrar As String
+        MP3Open("/tmp/cancion.mp3", Abrir)
+        MP3Play(Tocar)
+        MP3Stop(Parar)
+        MP3Close(Cerrar)
+        Assert.Equal({"0", "0", "0", "0"}, {Abrir, Tocar, Parar, Cerrar})
+    End Sub
+
+End Class
