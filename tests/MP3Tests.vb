@@ -5,7 +5,7 @@ Public Class MP3Tests
 
     <Fact>
     Public Sub CadaOrdenDejaElCodigoDeMCI()
-        Dim Abrir, Tocar, Parar, Cerrar As String
+        Dim Abrir As String = "", Tocar As String = "", Parar As String = "", Cerrar As String = ""
         MP3Open("/tmp/cancion.mp3", Abrir)
         MP3Play(Tocar)
         MP3Stop(Parar)
