@@ -84,6 +84,18 @@ Public Class ExploradorTests
 
         Assert.Equal("foto.png", Ventana.lblNombre.Text)
         Assert.NotNull(Ventana.picImg.Image)
+
+        ' A double click on the preview gives the list a copy of its image as background, and on
+        ' an empty preview, after a text file is chosen, clears it.
+        Dim DobleClic = Sub() GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ventana.picImg, {EventArgs.Empty})
+        DobleClic()
+        Assert.NotNull(Ventana.Explorador1.BackgroundImage)
+        Assert.NotSame(Ventana.picImg.Image, Ventana.Explorador1.BackgroundImage)
+        Ventana.Explorador1.SelectedItems(0).Selected = False
+        Ventana.Explorador1.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "a.txt").Selected = True
+        Assert.Null(Ventana.picImg.Image)
+        DobleClic()
+        Assert.Null(Ventana.Explorador1.BackgroundImage)
     End Sub
 
 End Class

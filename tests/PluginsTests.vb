@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports Codificador_de_Archivos
 
 ' A plug-in that records its call, so that no message box waits. Its assembly, this one, is what the

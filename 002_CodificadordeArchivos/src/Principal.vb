@@ -384,7 +384,7 @@ Fallo:
         ' renamed.
         If NombreN = Nothing Then Exit Sub
         Dim Tipo As String
-        If Mid(TxtRutaActual.Text, TxtRutaActual.Text.Length, 1) <> "\" Then TxtRutaActual.Text = TxtRutaActual.Text & "\"
+        If Mid(TxtRutaActual.Text, TxtRutaActual.Text.Length, 1) <> "\" And Mid(TxtRutaActual.Text, TxtRutaActual.Text.Length, 1) <> Path.DirectorySeparatorChar Then TxtRutaActual.Text = TxtRutaActual.Text & "\"
         ' A file keeps its old extension unless the new name already ends with it. foto.jpg
         ' renamed to viaje becomes viaje.jpg, and renamed to viaje.jpg it stays viaje.jpg.
         If (GetAttr(TxtRutaActual.Text & Lista.SelectedItems(0).Text) And FileAttribute.Directory) <> FileAttribute.Directory Then
@@ -404,7 +404,7 @@ Cancelar:
         If TxtRutaActual.Text = "Mi PC" Then Exit Sub
         If MsgBox("Está seguro de que desea eliminar el archivo o dirctorio seleccionado.", MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "Eliminar") = MsgBoxResult.No Then Exit Sub
 
-        If Mid(TxtRutaActual.Text, TxtRutaActual.Text.Length, 1) <> "\" Then TxtRutaActual.Text = TxtRutaActual.Text & "\"
+        If Mid(TxtRutaActual.Text, TxtRutaActual.Text.Length, 1) <> "\" And Mid(TxtRutaActual.Text, TxtRutaActual.Text.Length, 1) <> Path.DirectorySeparatorChar Then TxtRutaActual.Text = TxtRutaActual.Text & "\"
         If Not GetAttr(TxtRutaActual.Text & Lista.SelectedItems(0).Text) = FileAttribute.Directory Then
             ' The preview is released first, because an image loaded with Image.FromFile keeps its
             ' file open and the delete would fail.
@@ -420,7 +420,7 @@ Cancelar:
     Sub fNuevaCarpeta(ByVal TxtRutaActual As TextBox, ByVal Lista As ListView, ByVal IconosExplorador As ImageList)
         On Error GoTo Cancelar
         If TxtRutaActual.Text = "Mi PC" Then Exit Sub
-        If Mid(TxtRutaActual.Text, TxtRutaActual.Text.Length, 1) <> "\" Then TxtRutaActual.Text = TxtRutaActual.Text & "\"
+        If Mid(TxtRutaActual.Text, TxtRutaActual.Text.Length, 1) <> "\" And Mid(TxtRutaActual.Text, TxtRutaActual.Text.Length, 1) <> Path.DirectorySeparatorChar Then TxtRutaActual.Text = TxtRutaActual.Text & "\"
         Dim NuevaPestaña As String = InputBox("Introduzca el nuevo nombre para la nueva carpeta", "Crear carpeta")
         If NuevaPestaña = Nothing Then Exit Sub
         Directory.CreateDirectory(TxtRutaActual.Text & NuevaPestaña)
@@ -449,7 +449,7 @@ Cancelar:
         If Not Directory.Exists(TxtRutaActual.Text) Then Exit Sub
         Dim Ruta As String = TxtRutaActual.Text
         IconosCargados.Items.Clear()
-        If Not Mid(Ruta, Ruta.Length, 1) = "\" Then Ruta = Ruta & "\"
+        If Mid(Ruta, Ruta.Length, 1) <> "\" And Mid(Ruta, Ruta.Length, 1) <> Path.DirectorySeparatorChar Then Ruta = Ruta & "\"
         Dim CD As New DirectoryInfo(Ruta)
         For Each dir As DirectoryInfo In CD.GetDirectories
             IconosCargados.Items.Add(dir.Name)
@@ -549,7 +549,8 @@ Final:
         On Error Resume Next
         Explorador1.BackgroundImage.Dispose()
         ' The list keeps a copy of its own, since the preview's image is disposed on the next selection.
-        Explorador1.BackgroundImage = picImg.Image.Clone
+        ' An empty preview clears the background.
+        If picImg.Image Is Nothing Then Explorador1.BackgroundImage = Nothing Else Explorador1.BackgroundImage = picImg.Image.Clone
     End Sub
 
     Private Sub btnPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPlay.Click
