@@ -30,14 +30,18 @@ Public Class CodificacionTests
 
     <Fact>
     Public Sub UnArchivoCodificadoVuelveConSusBytesYSuExtension()
-        Dim Original() As Byte = Escribir(Carpeta & "nota.txt", 25000)
-        CodificarArchivo(Carpeta & "nota.txt", Carpeta & "nota.cod", Clave, New ProgressBar, New ProgressBar)
-        Assert.NotEqual(Original, File.ReadAllBytes(Carpeta & "nota.cod").Skip(10501).ToArray)
-        File.Delete(Carpeta & "nota.txt")
+        ' Also a name without an extension, and over an older, larger .cod and file of the same names.
+        For Each Nombre As String In {"nota.txt", "nota"}
+            Escribir(Carpeta & "nota.cod", 40000)
+            Dim Original() As Byte = Escribir(Carpeta & Nombre, 25000)
+            CodificarArchivo(Carpeta & Nombre, Carpeta & "nota.cod", Clave, New ProgressBar, New ProgressBar)
+            Assert.NotEqual(Original, File.ReadAllBytes(Carpeta & "nota.cod").Skip(10501).ToArray)
+            Escribir(Carpeta & Nombre, 30000)
 
-        DecodificarArchivo(Carpeta & "nota.cod", Carpeta, Clave, New ProgressBar, New ProgressBar)
+            DecodificarArchivo(Carpeta & "nota.cod", Carpeta, Clave, New ProgressBar, New ProgressBar)
 
-        Assert.Equal(Original, File.ReadAllBytes(Carpeta & "nota.txt"))
+            Assert.Equal(Original, File.ReadAllBytes(Carpeta & Nombre))
+        Next
     End Sub
 
     <Fact>
@@ -59,6 +63,12 @@ Public Class CodificacionTests
 
         Assert.Equal(File.ReadAllBytes(Carpeta & "carpeta\aaaaaaaa.txt"), File.ReadAllBytes(Carpeta & "salida\aaaaaaaa.txt"))
         Assert.Equal(File.ReadAllBytes(Carpeta & "carpeta\sub\b.bin"), File.ReadAllBytes(Carpeta & "salida\sub\b.bin"))
+
+        ' An empty folder gives an empty folder back.
+        Directory.CreateDirectory(Carpeta & "vacia")
+        CodificarCarpeta(Carpeta & "vacia", Carpeta & "vacia.ccod", Clave, New ProgressBar, New ProgressBar)
+        DecodificarCarpeta(Carpeta & "vacia.ccod", Carpeta & "salida vacia", Clave, New ProgressBar, New ProgressBar, False)
+        Assert.Empty(Directory.GetFileSystemEntries(Carpeta & "salida vacia"))
     End Sub
 
     <Fact>

@@ -56,4 +56,25 @@ Public Class EsteganografiaTests
         Assert.Equal(Antes, File.ReadAllBytes(BMP))
     End Sub
 
+    <Fact>
+    Public Sub CancelarUnDialogoTrasUnaVezAnteriorNoHaceNada()
+        Dim BMP As String = CrearBMP(64, 64)
+        Dim Archivo As String = CrearArchivo(100)
+        Using Ventana As New Estega.Principal
+            ' The dialogs keep the files chosen the time before.
+            Ventana.OpenFileDialog1.FileName = BMP
+            Ventana.OpenFileDialog2.FileName = Archivo
+            Esteganografiar(BMP, Archivo, 1, New ProgressBar)
+            Dim Antes() As Byte = File.ReadAllBytes(BMP)
+            File.WriteAllText(Archivo, "otro")
+            Using Responder(DialogResult.Cancel)
+                Pulsar(Ventana.Button1)
+                Assert.Equal(Antes, File.ReadAllBytes(BMP))
+                File.Delete(Archivo)
+                Pulsar(Ventana.Button2)
+                Assert.False(File.Exists(Archivo))
+            End Using
+        End Using
+    End Sub
+
 End Class

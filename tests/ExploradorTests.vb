@@ -51,6 +51,29 @@ Public Class ExploradorTests
 
         Assert.Equal("/", Ventana.TxtRutDir1.Text)
         Assert.Contains(PrimerNivel.Trim("/"c, "\"c), Elementos)
+
+        ' Inside an encoded folder, where the path box is hidden, Raiz stays where it is.
+        Ventana.Explorar(Carpeta & "zcarpeta", Ventana.TxtRutDir1, Ventana.Explorador1, Ventana.IcoExpl1)
+        Ventana.TxtRutDir1.Visible = False
+        Ventana.TbRaiz.PerformClick()
+        Assert.Equal(Carpeta & "zcarpeta\", Ventana.TxtRutDir1.Text)
+    End Sub
+
+    <Fact>
+    Public Sub EliminarBorraLaCarpetaElegidaAunqueEsteOculta()
+        Directory.CreateDirectory(Carpeta & ".oculta")
+        File.WriteAllText(Carpeta & ".oculta\c.txt", "c")
+        Ventana.Explorar(Carpeta, Ventana.TxtRutDir1, Ventana.Explorador1, Ventana.IcoExpl1)
+        ' A list keeps a selection once it has its window handle.
+        Assert.NotEqual(IntPtr.Zero, Ventana.Explorador1.Handle)
+        Ventana.Explorador1.Items.Cast(Of ListViewItem).First(Function(i) i.Text = ".oculta").Selected = True
+
+        Using Responder(DialogResult.Yes)
+            Ventana.fEliminar(Ventana.TxtRutDir1, Ventana.Explorador1, Ventana.IcoExpl1)
+        End Using
+
+        Assert.False(Directory.Exists(Carpeta & ".oculta"))
+        Assert.DoesNotContain(".oculta", Elementos)
     End Sub
 
     <Fact>

@@ -11,6 +11,12 @@ Public Class MP3Tests
         MP3Stop(Parar)
         MP3Close(Cerrar)
         Assert.Equal({"0", "0", "0", "0"}, {Abrir, Tocar, Parar, Cerrar})
+
+        ' Play with nothing chosen in the list plays nothing.
+        Using Ventana As New Codificador_de_Archivos.Principal
+            Pulsar(Ventana.btnPlay)
+            Assert.Equal("", Ventana.lblTitulo.Text)
+        End Using
     End Sub
 
 End Class

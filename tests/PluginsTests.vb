@@ -17,17 +17,23 @@ Public Class PluginsTests
     Public Sub UnPluginDeLaCarpetaSeListaYAlElegirloSeLlamaAccion()
         Dim Aplicacion As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "app" & Guid.NewGuid.ToString("N"), "Plugins")).Parent.FullName
         File.Copy(GetType(PluginDePrueba).Assembly.Location, Path.Combine(Aplicacion, "Plugins", "PluginDePrueba.dll"))
+        File.Copy(GetType(Interfaz.IPlugin).Assembly.Location, Path.Combine(Aplicacion, "Plugins", "SinPlugin.dll"))
         Using Ventana As New Principal
             Dim Privado As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
             GetType(Principal).GetField("pathAplicacion", Privado).SetValue(Ventana, Aplicacion)
             Assert.True(GetType(Principal).GetMethod("CargarPlugins", Privado).Invoke(Ventana, Nothing))
             Assert.True(GetType(Principal).GetMethod("CargarComboBox", Privado).Invoke(Ventana, Nothing))
+            Dim Elegir = Sub(Nombre As String) Ventana.TbComboPlugins.SelectedItem = Ventana.TbComboPlugins.Items.Cast(Of Object).Single(Function(i) i.ToString = Nombre)
 
-            Assert.Equal("PluginDePrueba.dll", Ventana.TbComboPlugins.Items(0).ToString)
-            Ventana.TbComboPlugins.SelectedIndex = 0
+            Elegir("PluginDePrueba.dll")
+            Assert.Equal("AB", AppDomain.CurrentDomain.GetData("Accion"))
+
+            ' A library with no plug-in in it runs nothing, not the one chosen before.
+            AppDomain.CurrentDomain.SetData("Accion", Nothing)
+            Elegir("SinPlugin.dll")
         End Using
 
-        Assert.Equal("AB", AppDomain.CurrentDomain.GetData("Accion"))
+        Assert.Null(AppDomain.CurrentDomain.GetData("Accion"))
     End Sub
 
 End Class

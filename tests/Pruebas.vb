@@ -14,4 +14,20 @@ Module Pruebas
         Return Carpeta
     End Function
 
+    ''' <summary>
+    ''' While the returned timer runs, each modal window that opens (a message box, a file dialog)
+    ''' is answered with Respuesta, as a user would answer it.
+    ''' </summary>
+    Function Responder(ByVal Respuesta As DialogResult) As Timer
+        Dim Reloj As New Timer With {.Interval = 100}
+        AddHandler Reloj.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList.ForEach(Sub(f) f.DialogResult = Respuesta)
+        Reloj.Start()
+        Return Reloj
+    End Function
+
+    ''' <summary>Raises a control's Click, as the user's click does, in a window that is not shown.</summary>
+    Sub Pulsar(ByVal Control As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Control, {EventArgs.Empty})
+    End Sub
+
 End Module

@@ -20,10 +20,10 @@ Public Class Principal
         Me.OpenFileDialog2.Filter = "Todos los archivos|*.*"
         Me.OpenFileDialog1.Title = "Elija el archivo BMP en el que va a esteganografiar"
         Me.OpenFileDialog2.Title = "Elija el archivo que desea ocultar en el BMP"
-        Me.OpenFileDialog1.ShowDialog()
-        Me.OpenFileDialog2.ShowDialog()
+        Dim Respuesta1 As DialogResult = Me.OpenFileDialog1.ShowDialog()
+        Dim Respuesta2 As DialogResult = Me.OpenFileDialog2.ShowDialog()
         ' Both dialogs are shown before this check, so cancelling either one stops the process.
-        If Me.OpenFileDialog1.FileName = "" Or Me.OpenFileDialog2.FileName = "" Then Exit Sub
+        If Respuesta1 <> DialogResult.OK Or Respuesta2 <> DialogResult.OK Or Me.OpenFileDialog1.FileName = "" Or Me.OpenFileDialog2.FileName = "" Then Exit Sub
         Try
             ' The track bar only goes from 0 to 2, which maps to 1, 2 or 4 bits.
             If Me.TrackBarNivel.Value = 0 Then
@@ -44,7 +44,7 @@ Public Class Principal
     Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.OpenFileDialog1.Filter = "Archivos BMP|*.bmp"
         Me.OpenFileDialog1.Title = "Elija el archivo BMP que contiene datos esteganografiados"
-        Me.OpenFileDialog1.ShowDialog()
+        If Me.OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         If Me.OpenFileDialog1.FileName = "" Or Me.OpenFileDialog1.FileName = "" Then Exit Sub
         Try
             ' Recovery must use the same level that was used to hide the file.

@@ -67,10 +67,10 @@ NextClave:
         Return CShort(i) 'Si no encuentra nada Devuelve 0
     End Function
     Function ExtrEXT(ByVal Archivo As String) As String
-        If BuscarCadena(Archivo, ".", True) <> 0 Then
+        If BuscarCadena(Archivo, ".", True) > Len(ExtrRutArch(Archivo)) Then 'Solo un punto del nombre, no de la ruta
             Return Mid(Archivo, BuscarCadena(Archivo, ".", True))
         Else
-            Return Nothing
+            Return ""
         End If
     End Function
     Function ExtrNomArch(ByVal Ruta As String) As Object
@@ -161,7 +161,7 @@ NextClave:
             Directory.Delete(Directorio & "\" & Carpetas.Items(i))
             i -= 1
         Loop
-        Directory.Delete(Directorio)
+        Directory.Delete(Directorio, True) 'También lo que EnumFiles no lista, como los archivos vacíos
     End Sub
     Function CodificarBytes(ByVal Bytes() As Byte, ByVal Clave() As Byte, ByVal PB As ProgressBar) As Byte()
         Dim ByteArray(Bytes.Length - 1) As Byte
@@ -240,7 +240,7 @@ NextClave:
     Public Sub ExtraerArchivo(ByVal Archivo As String, ByVal Destino As String, ByVal Clave() As Byte, ByVal Tamaño As Long, ByVal PB As ProgressBar, Optional ByVal Index As Long = Nothing, Optional ByVal Buffer As Integer = 10240)
         Dim FileStream As New FileStream(Archivo, FileMode.Open, FileAccess.Read)
         Dim BinReader As New BinaryReader(FileStream)
-        Dim FileStream2 As New FileStream(Destino, FileMode.OpenOrCreate, FileAccess.Write)
+        Dim FileStream2 As New FileStream(Destino, FileMode.Create, FileAccess.Write)
         Dim BinWritter As New BinaryWriter(FileStream2)
         Dim OrigByteArray(Buffer - 1) As Byte
         Dim ReadByteArray(Buffer - 1) As Byte
@@ -291,6 +291,7 @@ NextClave:
         Dim Basura(10240) As Byte
         Basura = RndClv(10240)
         Dim FileNum As Byte = FreeFile()
+        File.Delete(Archivo) 'Un archivo anterior con el mismo nombre se reemplaza entero
         FileOpen(FileNum, Archivo, OpenMode.Binary, OpenAccess.Write, OpenShare.LockReadWrite)
         FilePut(FileNum, Vercion, 1) 'Escritura de la Vercion
         ByteAux = Extencion.Length
@@ -422,7 +423,7 @@ NextClave:
         Loop
         Count = 0
         Posicion = FileLen(Destino) + 1 : PBTot.Maximum = Archivos.Items.Count : PBTot.Value = 0 : Abortar = False
-        Do
+        Do Until Count = Archivos.Items.Count 'Una carpeta sin archivos deja solo la cabecera
             Archivo = Archivos.Items.Item(Count)
             FileNum = FreeFile()
             FileOpen(FileNum, Destino, OpenMode.Binary)
@@ -479,7 +480,8 @@ NextClave:
         Posicion = 10502 : Dim LenArch As Long = FileLen(Archivo)
         PBTot.Value = PBTot.Maximum
         Abortar = False
-        Do
+        If ExtrArchivo = Nothing Then Directory.CreateDirectory(Destino)
+        Do Until Posicion >= LenArch 'Solo la cabecera: una carpeta vacía
             '//Extrae el Archivo
             FileNum = FreeFile()
             FileOpen(FileNum, Archivo, OpenMode.Binary)

@@ -60,7 +60,9 @@ Public Class Principal
 
         Try
             ' Every public, non-abstract type that implements an interface named Iplugin, matched
-            ' without regard to case, is created. If there are several, MiObj holds the last one.
+            ' without regard to case, is created. If there are several, MiObj holds the last one; with
+            ' none it stays Nothing and nothing runs.
+            MiObj = Nothing
             Dim Ensamblado As Assembly = Assembly.LoadFrom(DirectCast(TbComboPlugins.SelectedItem, Estructura).Clave.ToString)
 
             For Each TypeAssembly In Ensamblado.GetTypes
@@ -83,7 +85,7 @@ Public Class Principal
                 End If
             Next
 
-            Return True
+            Return MiObj IsNot Nothing
         Catch exc As Exception
             MsgBox(exc.Message)
             Return False
@@ -405,7 +407,7 @@ Cancelar:
         If MsgBox("Está seguro de que desea eliminar el archivo o dirctorio seleccionado.", MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "Eliminar") = MsgBoxResult.No Then Exit Sub
 
         If Mid(TxtRutaActual.Text, TxtRutaActual.Text.Length, 1) <> "\" And Mid(TxtRutaActual.Text, TxtRutaActual.Text.Length, 1) <> Path.DirectorySeparatorChar Then TxtRutaActual.Text = TxtRutaActual.Text & "\"
-        If Not GetAttr(TxtRutaActual.Text & Lista.SelectedItems(0).Text) = FileAttribute.Directory Then
+        If (GetAttr(TxtRutaActual.Text & Lista.SelectedItems(0).Text) And FileAttribute.Directory) <> FileAttribute.Directory Then
             ' The preview is released first, because an image loaded with Image.FromFile keeps its
             ' file open and the delete would fail.
             If picImg.Image IsNot Nothing Then picImg.Image.Dispose()
@@ -479,7 +481,8 @@ Final:
     End Sub
 
     Private Sub TbRaiz_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TbRaiz.Click
-        Raiz()
+        ' Inside the Temp copy of an encoded folder only Arriba leaves it.
+        If TxtRutDir1.Visible Then Raiz()
     End Sub
 
     Private Sub TbArriba_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TbArriba.Click
@@ -554,7 +557,7 @@ Final:
     End Sub
 
     Private Sub btnPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPlay.Click
-
+        If Explorador1.SelectedItems.Count = 0 Then Exit Sub
         Dim result As String
         result = 0
         MP3Stop(result)
@@ -590,7 +593,7 @@ Final:
         Dim PClv2 As String = Pass.TextBox1.Text
         ' If the accept button is still disabled after the dialog closes, no password was given
         ' and nothing is processed.
-        If Pass.btnAceptar.Enabled = False Then Exit Sub
+        If Pass.btnAceptar.Enabled = False Then Pass.Dispose() : Prog.Dispose() : Exit Sub
         Pass.Dispose()
         Dim Ruta As String = TxtRutDir1.Text & Explorador1.SelectedItems(0).Text
         lblNombreArch = Prog.lblNombre
@@ -632,6 +635,8 @@ Final:
         Welcome.ShowDialog()
         Welcome.Dispose()
         CargarPluging()
+        ' Without Plugins the window is already closed and disposed, and nothing more starts.
+        If IsDisposed Then Exit Sub
         MiPC(Explorador1, IcoExpl1, TxtRutDir1)
         ' Temp folders left from an earlier run are removed before browsing, and errors such as
         ' their absence are ignored.
