@@ -18,20 +18,19 @@ Module Iconos
         Public szTypeName As String
     End Structure
     Private Declare Function SHGetFileInfo Lib "shell32" Alias "SHGetFileInfoA" (ByVal pszPath As String, ByVal dwFileAttributes As Integer, ByRef psfi As  _
-     SHFILEINFO, ByVal ByValcbFileInfo As Integer, ByVal uFlags As Integer) As Integer
+     SHFILEINFO, ByVal cbFileInfo As Integer, ByVal uFlags As Integer) As Integer
     Private Declare Function DestroyIcon Lib "user32" (ByVal hIcon As IntPtr) As Boolean
 
     Public Function Extract(ByVal File As String, ByVal Size As IconSize) As Icon
         Dim fi As New SHFILEINFO
         Dim flags As Integer
-        Dim ReturnValue As Integer
         Select Case Size
             Case IconSize.Large
                 flags = SHGFI_ICON
             Case Else
                 flags = SHGFI_ICON Or SHGFI_SMALLICON
         End Select
-        ReturnValue = SHGetFileInfo(File, 0, fi, Marshal.SizeOf(fi), flags)
+        SHGetFileInfo(File, 0, fi, Marshal.SizeOf(fi), flags)
         ' The icon returned owns a copy; the shell's handle is released here.
         Extract = Icon.FromHandle(fi.hIcon).Clone
         DestroyIcon(fi.hIcon)
