@@ -45,7 +45,7 @@ Public Class Principal
         Me.OpenFileDialog1.Filter = "Archivos BMP|*.bmp"
         Me.OpenFileDialog1.Title = "Elija el archivo BMP que contiene datos esteganografiados"
         If Me.OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
-        If Me.OpenFileDialog1.FileName = "" Or Me.OpenFileDialog1.FileName = "" Then Exit Sub
+        If Me.OpenFileDialog1.FileName = "" Then Exit Sub
         Try
             ' Recovery must use the same level that was used to hide the file.
             If Me.TrackBarNivel.Value = 0 Then
