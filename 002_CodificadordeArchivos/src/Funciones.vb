@@ -32,13 +32,11 @@ Module Funciones
     End Function
     Function CalcClv(ByVal Clave() As Byte) As Byte()
         Dim res(Clave.Length - 1) As Byte
-        Dim Primer As Byte = 0I
+        Dim Primer As Byte = 0
         Dim CA As Integer = 0
-NewClave:
         For Each CB As Byte In Clave
             Primer = Suma(Primer, CB)
         Next
-NextClave:
         For Each CB As Byte In Clave
             res(CA) = Multiplicacion(CB, Primer)
             CA += 1
@@ -282,14 +280,13 @@ NextClave:
         End Using
         Return res
     End Function
-    'Funciones para trabajar con un archivo *.pkt
+    'Funciones para trabajar con un archivo *.cod
     Function Vercion() As String
         Return "2.2.4"
     End Function
     Function CrearCabecera(ByVal Archivo As String, ByVal Extencion As String) As Byte()
         Dim ByteAux As Byte
-        Dim Basura(10240) As Byte
-        Basura = RndClv(10240)
+        Dim Basura() As Byte = RndClv(10240)
         Dim FileNum As Byte = FreeFile()
         File.Delete(Archivo) 'Un archivo anterior con el mismo nombre se reemplaza entero
         FileOpen(FileNum, Archivo, OpenMode.Binary, OpenAccess.Write, OpenShare.LockReadWrite)
@@ -302,8 +299,7 @@ NextClave:
         Return Basura
     End Function
     Function ExtraerRndClv(ByVal Archivo As String) As Byte()
-        Dim bArray(10240) As Byte
-        bArray = RndClv(10240)
+        Dim bArray() As Byte = RndClv(10240)
         Dim FileNum As Byte = FreeFile()
         FileOpen(FileNum, Archivo, OpenMode.Binary, OpenAccess.Read, OpenShare.LockReadWrite)
         FileGet(FileNum, bArray, 262)
@@ -378,7 +374,7 @@ NextClave:
         Abortar = False
         ExtraerArchivo(Archivo, Destino, ByteArray, FileLen(Archivo) - 10501, PBPar, 10501)
     End Sub
-    'Funciones para trabajar con un archivo *.pkt con multiples archivos
+    'Funciones para trabajar con un archivo *.ccod con multiples archivos
     Sub CodificarCarpeta(ByVal Ruta As String, ByVal Destino As String, ByVal Clave As String, ByVal PBTot As ProgressBar, ByVal PBPar As ProgressBar)
         Dim Archivos As New ListBox
         Dim Carpetas As New ListBox
