@@ -20,7 +20,7 @@ Public Class Principal
         End Function
     End Structure
 
-    Private objPlugin As interfaz.IPlugin
+    Private objPlugin As Interfaz.IPlugin
     Private MiObj As Interfaz.IPlugin
     Private Const pathPlugins As String = "\Plugins"
     Private FilePlugins() As String
@@ -46,7 +46,7 @@ Public Class Principal
         For Each pathPlugin As String In FilePlugins
             file = New FileInfo(pathPlugin)
             Infoplugin.Clave = pathPlugin
-            Infoplugin.Descripcion = file.Name.ToString
+            Infoplugin.Descripcion = file.Name
             TbComboPlugins.Items.Add(Infoplugin)
         Next
 
@@ -55,7 +55,6 @@ Public Class Principal
     End Function
     Private Function EjecutarPlugin() As Boolean
         Dim TypeAssembly As System.Type
-        Dim Obj As Object
         Dim Mitype As Type
 
         Try
@@ -63,7 +62,7 @@ Public Class Principal
             ' without regard to case, is created. If there are several, MiObj holds the last one; with
             ' none it stays Nothing and nothing runs.
             MiObj = Nothing
-            Dim Ensamblado As Assembly = Assembly.LoadFrom(DirectCast(TbComboPlugins.SelectedItem, Estructura).Clave.ToString)
+            Dim Ensamblado As Assembly = Assembly.LoadFrom(DirectCast(TbComboPlugins.SelectedItem, Estructura).Clave)
 
             For Each TypeAssembly In Ensamblado.GetTypes
                 If TypeAssembly.IsPublic Then
@@ -77,8 +76,7 @@ Public Class Principal
 
                         If (Not (Mitype Is Nothing)) Then
                             'Crea instancia del plugin
-                            Obj = Ensamblado.CreateInstance(TypeAssembly.FullName)
-                            MiObj = DirectCast(Obj, Interfaz.IPlugin)
+                            MiObj = DirectCast(Ensamblado.CreateInstance(TypeAssembly.FullName), Interfaz.IPlugin)
 
                         End If
                     End If
@@ -93,7 +91,7 @@ Public Class Principal
 
     End Function
     Private Sub CargarPluging()
-        pathAplicacion = My.Application.Info.DirectoryPath.ToString()
+        pathAplicacion = My.Application.Info.DirectoryPath
 
         ' A missing Plugins folder beside the program closes the application.
         If Not CargarPlugins() Then
@@ -106,7 +104,7 @@ Public Class Principal
     End Sub
     Private Sub TbComboPlugins_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TbComboPlugins.SelectedIndexChanged
         If EjecutarPlugin() Then
-            Dim result As Boolean = MiObj.Accion("A", "B")
+            MiObj.Accion("A", "B")
         End If
     End Sub
     Public Delegate Sub ActualizaAuto()
@@ -423,9 +421,9 @@ Cancelar:
         On Error GoTo Cancelar
         If TxtRutaActual.Text = "Mi PC" Then Exit Sub
         If Mid(TxtRutaActual.Text, TxtRutaActual.Text.Length, 1) <> "\" And Mid(TxtRutaActual.Text, TxtRutaActual.Text.Length, 1) <> Path.DirectorySeparatorChar Then TxtRutaActual.Text = TxtRutaActual.Text & "\"
-        Dim NuevaPestaña As String = InputBox("Introduzca el nuevo nombre para la nueva carpeta", "Crear carpeta")
-        If NuevaPestaña = Nothing Then Exit Sub
-        Directory.CreateDirectory(TxtRutaActual.Text & NuevaPestaña)
+        Dim NombreCarpeta As String = InputBox("Introduzca el nuevo nombre para la nueva carpeta", "Crear carpeta")
+        If NombreCarpeta = Nothing Then Exit Sub
+        Directory.CreateDirectory(TxtRutaActual.Text & NombreCarpeta)
         Explorar(TxtRutaActual.Text, TxtRutaActual, Lista, IconosExplorador)
         Exit Sub
 ' An error here leaves without reloading the list.
@@ -445,29 +443,29 @@ Cancelar:
     ''' </summary>
     Public Sub AutoActualizar(ByVal Lista As ListView, ByVal TxtRutaActual As TextBox, ByVal IconosExpl As ImageList)
         On Error GoTo Final
-        Dim IconosCargados As New ListBox
+        Dim NombresEnDisco As New ListBox
         If Not Me.Enabled Then Exit Sub
         ' "Mi PC" is not a directory, so the drive list is never refreshed from here.
         If Not Directory.Exists(TxtRutaActual.Text) Then Exit Sub
         Dim Ruta As String = TxtRutaActual.Text
-        IconosCargados.Items.Clear()
+        NombresEnDisco.Items.Clear()
         If Mid(Ruta, Ruta.Length, 1) <> "\" And Mid(Ruta, Ruta.Length, 1) <> Path.DirectorySeparatorChar Then Ruta = Ruta & "\"
         Dim CD As New DirectoryInfo(Ruta)
         For Each dir As DirectoryInfo In CD.GetDirectories
-            IconosCargados.Items.Add(dir.Name)
+            NombresEnDisco.Items.Add(dir.Name)
         Next
 
         For Each File As FileInfo In CD.GetFiles
-            IconosCargados.Items.Add(File.Name)
+            NombresEnDisco.Items.Add(File.Name)
         Next
 
-        If IconosCargados.Items.Count <> Lista.Items.Count Then
+        If NombresEnDisco.Items.Count <> Lista.Items.Count Then
             Explorar(Ruta, TxtRutaActual, Lista, IconosExpl)
             Exit Sub
         End If
-        Dim Mui As Int16 = 0
+        Dim Indice As Int16 = 0
         Do
-            If Lista.Items.Item(Mui).Text <> IconosCargados.Items.Item(Mui) Then
+            If Lista.Items.Item(Indice).Text <> NombresEnDisco.Items.Item(Indice) Then
 
                 Explorar(Ruta, TxtRutaActual, Lista, IconosExpl)
                 Me.Refresh()
@@ -475,8 +473,8 @@ Cancelar:
 
                 Exit Sub
             End If
-            Mui = Mui + 1
-        Loop Until (Mui = Lista.Items.Count)
+            Indice = Indice + 1
+        Loop Until (Indice = Lista.Items.Count)
 Final:
     End Sub
 
@@ -529,10 +527,10 @@ Final:
                 ' Inside an encoded folder the size shown is the first eight bytes of the file
                 ' read as a Long, not the file length. FileClose without arguments closes every
                 ' file opened with FileOpen.
-                Dim txtTmaño As Byte = FreeFile()
-                FileOpen(txtTmaño, TxtRutDir1.Text & Explorador1.SelectedItems(0).Text, OpenMode.Binary, OpenAccess.Read)
+                Dim FileNum As Byte = FreeFile()
+                FileOpen(FileNum, TxtRutDir1.Text & Explorador1.SelectedItems(0).Text, OpenMode.Binary, OpenAccess.Read)
                 Dim LenTam As Long
-                FileGet(txtTmaño, LenTam, 1)
+                FileGet(FileNum, LenTam, 1)
                 FileClose()
                 lblTmñoArchivo.Text = "Tamaño: " & LenTam & " Bytes"
             End If
@@ -605,10 +603,10 @@ Final:
                 DecodificarArchivo(Ruta, ExtrRutArch(Ruta), PClv2, Prog.PBPar, Prog.PBTot)
             ElseIf ExtrEXT(Ruta) = ".ccod" Then
                 Prog.LblProgreso.Text = "Decodificando . . ."
-                DecodificarCarpeta(Ruta, ExtrRutArch(Ruta) & Mid(CStr(ExtrNomArch(Ruta)), 1, Len(ExtrNomArch(Ruta)) - Len(ExtrEXT(Ruta))), PClv2, Prog.PBTot, Prog.PBPar, False, Nothing)
+                DecodificarCarpeta(Ruta, ExtrRutArch(Ruta) & Mid(ExtrNomArch(Ruta), 1, Len(ExtrNomArch(Ruta)) - Len(ExtrEXT(Ruta))), PClv2, Prog.PBTot, Prog.PBPar, False, Nothing)
             Else
                 Prog.LblProgreso.Text = "Codificando . . ."
-                CodificarArchivo(Ruta, ExtrRutArch(Ruta) & Mid(CStr(ExtrNomArch(Ruta)), 1, Len(ExtrNomArch(Ruta)) - Len(ExtrEXT(Ruta))) & ".cod", PClv2, Prog.PBPar, Prog.PBTot)
+                CodificarArchivo(Ruta, ExtrRutArch(Ruta) & Mid(ExtrNomArch(Ruta), 1, Len(ExtrNomArch(Ruta)) - Len(ExtrEXT(Ruta))) & ".cod", PClv2, Prog.PBPar, Prog.PBTot)
             End If
         ElseIf Directory.Exists(TxtRutDir1.Text & Explorador1.SelectedItems(0).Text) Then
             Prog.LblProgreso.Text = "Codificando . . ."
