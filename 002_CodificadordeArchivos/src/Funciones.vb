@@ -84,7 +84,7 @@ Module Funciones
     Sub EnumFiles(ByVal ListBox1 As ListBox, ByVal ListBox2 As ListBox, ByVal Ruta As String)
         FileClose()
         Dim Buscar As String
-        Dim Goal As String
+        Dim RutaRelativa As String
         If Right(Ruta, 1) <> "\" Then
             Buscar = Ruta & "\"
         Else
@@ -99,42 +99,42 @@ Module Funciones
         Dim Num As Integer = 0
         For Each fileInfo In dirInfo.GetFiles
             Dim ALen As Short = Len(Buscar) + 1
-            Goal = Buscar & fileInfo.Name
-            Goal = Mid(Goal, ALen, Len(Goal) - ALen + 1)
-            If FileLen(Buscar & fileInfo.Name) <> 0 Then ListBox2.Items.Add(Goal)
+            RutaRelativa = Buscar & fileInfo.Name
+            RutaRelativa = Mid(RutaRelativa, ALen, Len(RutaRelativa) - ALen + 1)
+            If FileLen(Buscar & fileInfo.Name) <> 0 Then ListBox2.Items.Add(RutaRelativa)
             Num = Num + 1
         Next
         Application.DoEvents()
         Num = 0
         For Each dirInfop In dirInfo.GetDirectories
             Dim ALen As Short = Len(Buscar) + 1
-            Goal = Buscar & dirInfop.Name
-            Goal = Mid(Goal, ALen, Len(Goal) - ALen + 1)
-            ListBox1.Items.Add(Goal)
+            RutaRelativa = Buscar & dirInfop.Name
+            RutaRelativa = Mid(RutaRelativa, ALen, Len(RutaRelativa) - ALen + 1)
+            ListBox1.Items.Add(RutaRelativa)
             Num = Num + 1
         Next
         Application.DoEvents()
         If Num <> 0 Then
             Dim CoA As Integer = 0
-            Dim RAM As String
+            Dim RutaCarpeta As String
             Do
-                RAM = Buscar & ListBox1.Items.Item(CoA) & "\"
-                dirInfo = New IO.DirectoryInfo(RAM)
+                RutaCarpeta = Buscar & ListBox1.Items.Item(CoA) & "\"
+                dirInfo = New IO.DirectoryInfo(RutaCarpeta)
                 Num = 0
                 For Each dirInfop In dirInfo.GetDirectories
                     Dim ALen As Short = Len(Buscar) + 1
-                    Goal = RAM & dirInfop.Name
-                    Goal = Mid(Goal, ALen, Len(Goal) - ALen + 1)
-                    ListBox1.Items.Add(Goal)
+                    RutaRelativa = RutaCarpeta & dirInfop.Name
+                    RutaRelativa = Mid(RutaRelativa, ALen, Len(RutaRelativa) - ALen + 1)
+                    ListBox1.Items.Add(RutaRelativa)
                     Num = Num + 1
                 Next
                 Application.DoEvents()
                 Num = 0
                 For Each fileInfo In dirInfo.GetFiles
                     Dim ALen As Short = Len(Buscar) + 1
-                    Goal = RAM & fileInfo.Name
-                    Goal = Mid(Goal, ALen, Len(Goal) - ALen + 1)
-                    If FileLen(RAM & fileInfo.Name) <> 0 Then ListBox2.Items.Add(Goal)
+                    RutaRelativa = RutaCarpeta & fileInfo.Name
+                    RutaRelativa = Mid(RutaRelativa, ALen, Len(RutaRelativa) - ALen + 1)
+                    If FileLen(RutaCarpeta & fileInfo.Name) <> 0 Then ListBox2.Items.Add(RutaRelativa)
                     Num = Num + 1
                 Next
                 CoA += 1
