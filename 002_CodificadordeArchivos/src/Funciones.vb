@@ -439,7 +439,7 @@ Module Funciones
             Posicion += LenAux2 'Añade la longitud del archivo escrito a la posisión
             Count += 1
             PBTot.Value = Count
-            If Count = Archivos.Items.Count Or Abortar = True Then Exit Do
+            If Abortar = True Then Exit Do
         Loop
         Archivos.Dispose()
     End Sub
@@ -512,7 +512,7 @@ Module Funciones
             End If
 
             Posicion += LenAux2 + 1
-            If Posicion >= LenArch Or Abortar Then Exit Do
+            If Abortar Then Exit Do
         Loop
         FileClose()
     End Sub
