@@ -12,13 +12,6 @@ Public Class CodificacionTests
         lblTmñoArch = New Label
     End Sub
 
-    Private Function Escribir(ByVal Ruta As String, ByVal Largo As Integer) As Byte()
-        Dim Bytes(Largo - 1) As Byte
-        Call New Random(Largo).NextBytes(Bytes)
-        File.WriteAllBytes(Ruta, Bytes)
-        Return Bytes
-    End Function
-
     ''' <summary>Encodes a folder holding aaaaaaaa.txt and sub/b.bin into carpeta.ccod.</summary>
     Private Function CodificarCarpetaDePrueba() As String
         Directory.CreateDirectory(Carpeta & "carpeta\sub")

@@ -17,11 +17,8 @@ Public Class EsteganografiaTests
     End Function
 
     Private Function CrearArchivo(ByVal Largo As Integer) As String
-        Dim Ruta As String = Carpeta & "secreto.txt"
-        Dim Bytes(Largo - 1) As Byte
-        Call New Random(7).NextBytes(Bytes)
-        File.WriteAllBytes(Ruta, Bytes)
-        Return Ruta
+        Escribir(Carpeta & "secreto.txt", Largo)
+        Return Carpeta & "secreto.txt"
     End Function
 
     <Fact>

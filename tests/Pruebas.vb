@@ -14,6 +14,14 @@ Module Pruebas
         Return Carpeta
     End Function
 
+    ''' <summary>Writes Largo random bytes to Ruta and returns them.</summary>
+    Function Escribir(ByVal Ruta As String, ByVal Largo As Integer) As Byte()
+        Dim Bytes(Largo - 1) As Byte
+        Call New Random(Largo).NextBytes(Bytes)
+        File.WriteAllBytes(Ruta, Bytes)
+        Return Bytes
+    End Function
+
     ''' <summary>
     ''' While the returned timer runs, each modal window that opens (a message box, a file dialog)
     ''' is answered with Respuesta, as a user would answer it.
